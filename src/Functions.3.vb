@@ -30,6 +30,9 @@ Partial Module Functions
         SMPS.Vars.CTR = Form1.tCTR.Text / 100
         SMPS.Vars.Fopto = CDbl(Form1.tFopto.Text)
         SMPS.Vars.Vfopto = CDbl(Form1.tVfopto.Text)
+        ' compRledMax reads Vdd and Vcesat from Cvars; Vcesat is entered in mV.
+        SMPS.Vars.Cvars("Vdd").Value = CDbl(Form1.tVdd.Text)
+        SMPS.Vars.Cvars("Vcesat").Value = Form1.tVcesat.Text / 1000
 
         SMPS.Vars.Mc = 1   'compute RampCompMc in RampCompUpdate
 

@@ -54,4 +54,21 @@ Partial Module Functions
         Form1.CbutUpdateFinal.BackColor = Color.GreenYellow
 
     End Sub
+    Sub UpdateTL431()
+        ' Ibias is entered in uA; the compensator comes from the loop just plotted.
+        SMPS.Vars.Ibias = Form1.tIbias.Text / 1000000
+        SMPS.TL431.fzk1 = SMPS.LoopControl.fzk1
+        SMPS.TL431.fpk1 = SMPS.LoopControl.fpk1
+        SMPS.TL431.G = SMPS.LoopControl.NeededGain
+        SMPS.TL431.CompType = CurCompType
+        SMPS.TL431.Init()
+
+        If SMPS.Vars.TLV431 Then Form1.tTL431.Text = "TLV431" Else Form1.tTL431.Text = "TL431"
+        ' Resistors shown in kOhm, capacitors in nF.
+        Form1.tRlower.Text = Math.Round(SMPS.TL431.RlowerNorm.Value / 1000, 2)
+        Form1.tRupper.Text = Math.Round(SMPS.TL431.RupperNorm.Value / 1000, 2)
+        Form1.tRled.Text = Math.Round(SMPS.TL431.RledNorm.Value / 1000, 2)
+        Form1.tCzero.Text = Math.Round(SMPS.TL431.CzeroNorm.Value * 1000000000.0, 3)
+        Form1.tCpole.Text = Math.Round(SMPS.TL431.CpoleNorm.Value * 1000000000.0, 3)
+    End Sub
 End Module

@@ -121,6 +121,27 @@ Partial Module Functions
     End Sub
 
 
+    ''' <summary>
+    ''' Called for each tabulated point in rising frequency. A point is of type 2 where its gain is
+    ''' under -G0mindb (a TL431 type 2 with Rled under RledMax adds that gain) and of type 1
+    ''' elsewhere. An entry is added at the first point, at each change of type and at the last
+    ''' point, so PlotZone shades from one entry's LastFreq to the next with the earlier type.
+    ''' </summary>
+    Public Sub GetZone(ByVal moduleVal As Object, ByVal argument As Object, ByVal freq As Object, ByVal zones As Collection)
+        Dim CompType As Integer = 1
+        If moduleVal < -SMPS.Vars.G0mindb Then CompType = 2
+
+        If zones.Count = 0 OrElse zones(zones.Count).CompType <> CompType OrElse freq = TabFrequency(Elements - 1) Then
+            Dim zone As New SMPSZone
+            zone.CompType = CompType
+            zone.LastFreq = freq
+            zone.LastMod = moduleVal
+            zone.LastArg = argument
+            zone.SerieIndex = zones.Count + 1
+            zones.Add(zone)
+        End If
+    End Sub
+
     Public Sub loadTabFinal(ByVal crossFreq As Object, ByVal boolval As Object)
 
         Dim inCrossFreq2 As Object

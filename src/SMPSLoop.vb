@@ -1,10 +1,10 @@
 Public Class SMPSLoop
 
-    Public FcArg As New SMPSVarsVal
+    Public FcArg As Object
     Public UserFreq As New SMPSVarsVal
-    Public NeededGain, NeededBoost As New SMPSVarsVal 'calculated parameters
-    Public k, fpk1, fzk1, fpopto As New SMPSVarsVal
-    Public Fpk1Max As New SMPSVarsVal
+    Public NeededGain, NeededBoost As Object 'calculated parameters
+    Public k, fpk1, fzk1, fpopto As Object
+    Public Fpk1Max As Object
     Dim Vars, func As Object
 
     Public Sub LoadVal(ByRef VarObj As Object, ByRef FuncObj As Object)
@@ -46,7 +46,7 @@ Public Class SMPSLoop
         fpk1 = k * Vars.LoopFC
     End Sub
     Private Sub compFpk1Max()
-        Fpk1Max = (1 / (2 * Math.PI * Vars.Rpullup * (Vars.CpoleMin + (1 / (2 * Math.PI * Vars.Fopto * Vars.Rpullup)))))
+        Fpk1Max = (1 / (2 * Math.PI * Vars.Rpullup * (Vars.Cvars("CpoleMin").Value + (1 / (2 * Math.PI * Vars.Fopto * Vars.Rpullup)))))
     End Sub
     Private Sub compfzk1()
         fzk1 = Vars.LoopFC / k

@@ -1,6 +1,6 @@
 Public Class SMPSRampGeneration
-    Public Vpeak, Sramp, Rramp As New SMPSVarsVal
-    Public D, Se As New SMPSVarsVal
+    Public Vpeak, Sramp, Rramp As Object
+    Public D, Se As Object
 
     Dim Vars, func As Object
 

@@ -1,9 +1,11 @@
 Public Class SMPStl431
-    Public fzk1, G, fpk1 As New SMPSVarsVal
+    Public fzk1, G, fpk1 As Object
 
-    Public Rlower, RlowerNorm, Rupper, RupperNorm, Rled, RledNorm As New SMPSVarsVal
-    Public Czero, CzeroNorm, Cpole, CpoleNorm, Copto, Fp0, Ctot As New SMPSVarsVal
-    Public CompType As New SMPSVarsVal
+    Public Rlower, Rupper, Rled As Object
+    Public RlowerNorm, RupperNorm, RledNorm As New SMPSVarsVal
+    Public Czero, Cpole, Copto, Fp0, Ctot As Object
+    Public CzeroNorm, CpoleNorm As New SMPSVarsVal
+    Public CompType As Object
 
     Dim Vars, func As Object
 
