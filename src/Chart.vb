@@ -192,12 +192,12 @@ Module Chart
                             FcYMod = ModFcPoint(0)
                             FcYArg = ArgFcPoint(0)
                             ' Chart4 sets only the Y cursors. Its X cursor is left as it was, and
-                            ' its label shows the tFinalFcFP text unrounded.
+                            ' its label shows the crossover FcPoint(0) of the markers.
                             Form1.Chart4.ChartAreas(0).CursorY.Position = FcYMod
                             Form1.Chart4.ChartAreas(1).CursorY.Position = FcYArg
 
                             'Display values in labels
-                        Form1.lCursor3.Text = "Frequency: " + Form1.tFinalFcFP.Text + " Hz" & vbCrLf & "Magnitude: " & Math.Round(FcYMod, 1) & " dB" _
+                        Form1.lCursor3.Text = "Frequency: " & Math.Round(FcPoint(0), 0) & " Hz" & vbCrLf & "Magnitude: " & Math.Round(FcYMod, 1) & " dB" _
                             & vbCrLf & "Phase: " & Math.Round(FcYArg, 1) & " °"
 
                         End If
