@@ -193,21 +193,22 @@ Partial Class Form1
         Me.lCursor2 = New Label()
         Me.Label58 = New Label()
         Me.tFc = New TextBox()
-        Me.lFcMaxLoop = New Label()
         Me.Label59 = New Label()
+        Me.lFcMaxLoop = New Label()
+        Me.Label60 = New Label()
         Me.tPM = New TextBox()
         Me.CbutUpdateLoop = New Button()
-        Me.Label60 = New Label()
-        Me.tModLoop = New TextBox()
         Me.Label61 = New Label()
-        Me.tArgLoop = New TextBox()
+        Me.tModLoop = New TextBox()
         Me.Label62 = New Label()
-        Me.tNeededGain = New TextBox()
+        Me.tArgLoop = New TextBox()
         Me.Label63 = New Label()
-        Me.tNeededBoost = New TextBox()
+        Me.tNeededGain = New TextBox()
         Me.Label64 = New Label()
-        Me.tPole = New TextBox()
+        Me.tNeededBoost = New TextBox()
         Me.Label65 = New Label()
+        Me.tPole = New TextBox()
+        Me.Label66 = New Label()
         Me.tZero = New TextBox()
         Me.CommandButton1 = New Button()
         Me.lLoopFopto = New Label()
@@ -218,43 +219,43 @@ Partial Class Form1
         Me.Chart3Series1 = New DataVisualization.Charting.Series()
         Me.Chart3Series2 = New DataVisualization.Charting.Series()
         Me.Chart3Series3 = New DataVisualization.Charting.Series()
-        Me.Label66 = New Label()
-        Me.tRpullupOpto = New TextBox()
         Me.Label67 = New Label()
-        Me.tIbias = New TextBox()
+        Me.tRpullupOpto = New TextBox()
         Me.Label68 = New Label()
-        Me.tTL431 = New TextBox()
+        Me.tIbias = New TextBox()
         Me.Label69 = New Label()
-        Me.tRlower = New TextBox()
+        Me.tTL431 = New TextBox()
         Me.Label70 = New Label()
-        Me.tRupper = New TextBox()
+        Me.tRlower = New TextBox()
         Me.Label71 = New Label()
-        Me.tRled = New TextBox()
+        Me.tRupper = New TextBox()
         Me.Label72 = New Label()
-        Me.tCzero = New TextBox()
+        Me.tRled = New TextBox()
         Me.Label73 = New Label()
-        Me.tCpole = New TextBox()
+        Me.tCzero = New TextBox()
         Me.Label74 = New Label()
-        Me.tFinalFc = New TextBox()
+        Me.tCpole = New TextBox()
         Me.Label75 = New Label()
-        Me.tPhaseMargin = New TextBox()
+        Me.tFinalFc = New TextBox()
         Me.Label76 = New Label()
-        Me.tVbulkFP = New TextBox()
+        Me.tPhaseMargin = New TextBox()
         Me.Label77 = New Label()
-        Me.tIoutFP = New TextBox()
+        Me.tVbulkFP = New TextBox()
         Me.Label78 = New Label()
-        Me.tResrFP = New TextBox()
+        Me.tIoutFP = New TextBox()
         Me.Label79 = New Label()
+        Me.tResrFP = New TextBox()
+        Me.Label80 = New Label()
         Me.tCTRFP = New TextBox()
         Me.CbutUpdateFinal = New Button()
         Me.lOperModeFP = New Label()
         Me.lVbulkCritFP = New Label()
         Me.lIoutCritFP = New Label()
-        Me.Label80 = New Label()
-        Me.tDutyCycleFP = New TextBox()
         Me.Label81 = New Label()
-        Me.tFinalFcFP = New TextBox()
+        Me.tDutyCycleFP = New TextBox()
         Me.Label82 = New Label()
+        Me.tFinalFcFP = New TextBox()
+        Me.Label83 = New Label()
         Me.tPhaseMarginFP = New TextBox()
         Me.lCursor3 = New Label()
         Me.Chart4 = New DataVisualization.Charting.Chart()
@@ -907,72 +908,76 @@ Partial Class Form1
         Me.tFc.Location = New Point(150, 10)
         Me.tFc.Name = "tFc"
         Me.tFc.Size = New Size(90, 20)
-        Me.lFcMaxLoop.Location = New Point(8, 36)
-        Me.lFcMaxLoop.Name = "lFcMaxLoop"
-        Me.lFcMaxLoop.Size = New Size(232, 20)
-        Me.lFcMaxLoop.Text = ""
-        Me.Label59.Location = New Point(8, 63)
+        Me.Label59.Location = New Point(8, 39)
         Me.Label59.Name = "Label59"
         Me.Label59.Size = New Size(140, 18)
-        Me.Label59.Text = "Phase margin (deg)"
-        Me.tPM.Location = New Point(150, 60)
+        Me.Label59.Text = "(must be under"
+        Me.lFcMaxLoop.Location = New Point(150, 39)
+        Me.lFcMaxLoop.Name = "lFcMaxLoop"
+        Me.lFcMaxLoop.Size = New Size(90, 18)
+        Me.lFcMaxLoop.Text = ""
+        Me.Label60.Location = New Point(8, 65)
+        Me.Label60.Name = "Label60"
+        Me.Label60.Size = New Size(140, 18)
+        Me.Label60.Text = "Phase margin (deg)"
+        Me.tPM.Location = New Point(150, 62)
         Me.tPM.Name = "tPM"
         Me.tPM.Size = New Size(90, 20)
-        Me.CbutUpdateLoop.Location = New Point(8, 86)
+        Me.CbutUpdateLoop.Location = New Point(8, 88)
         Me.CbutUpdateLoop.Name = "CbutUpdateLoop"
         Me.CbutUpdateLoop.Size = New Size(232, 24)
         Me.CbutUpdateLoop.Text = "Update loop"
-        Me.Label60.Location = New Point(8, 119)
-        Me.Label60.Name = "Label60"
-        Me.Label60.Size = New Size(140, 18)
-        Me.Label60.Text = "H gain at fc (dB)"
-        Me.tModLoop.ReadOnly = True
-        Me.tModLoop.Location = New Point(150, 116)
-        Me.tModLoop.Name = "tModLoop"
-        Me.tModLoop.Size = New Size(90, 20)
-        Me.Label61.Location = New Point(8, 145)
+        Me.Label61.Location = New Point(8, 121)
         Me.Label61.Name = "Label61"
         Me.Label61.Size = New Size(140, 18)
-        Me.Label61.Text = "H phase at fc (deg)"
-        Me.tArgLoop.ReadOnly = True
-        Me.tArgLoop.Location = New Point(150, 142)
-        Me.tArgLoop.Name = "tArgLoop"
-        Me.tArgLoop.Size = New Size(90, 20)
-        Me.Label62.Location = New Point(8, 171)
+        Me.Label61.Text = "H gain at fc (dB)"
+        Me.tModLoop.ReadOnly = True
+        Me.tModLoop.Location = New Point(150, 118)
+        Me.tModLoop.Name = "tModLoop"
+        Me.tModLoop.Size = New Size(90, 20)
+        Me.Label62.Location = New Point(8, 147)
         Me.Label62.Name = "Label62"
         Me.Label62.Size = New Size(140, 18)
-        Me.Label62.Text = "Needed gain (dB)"
-        Me.tNeededGain.ReadOnly = True
-        Me.tNeededGain.Location = New Point(150, 168)
-        Me.tNeededGain.Name = "tNeededGain"
-        Me.tNeededGain.Size = New Size(90, 20)
-        Me.Label63.Location = New Point(8, 197)
+        Me.Label62.Text = "H phase at fc (deg)"
+        Me.tArgLoop.ReadOnly = True
+        Me.tArgLoop.Location = New Point(150, 144)
+        Me.tArgLoop.Name = "tArgLoop"
+        Me.tArgLoop.Size = New Size(90, 20)
+        Me.Label63.Location = New Point(8, 173)
         Me.Label63.Name = "Label63"
         Me.Label63.Size = New Size(140, 18)
-        Me.Label63.Text = "Needed boost (deg)"
-        Me.tNeededBoost.ReadOnly = True
-        Me.tNeededBoost.Location = New Point(150, 194)
-        Me.tNeededBoost.Name = "tNeededBoost"
-        Me.tNeededBoost.Size = New Size(90, 20)
-        Me.Label64.Location = New Point(8, 223)
+        Me.Label63.Text = "Needed gain (dB)"
+        Me.tNeededGain.ReadOnly = True
+        Me.tNeededGain.Location = New Point(150, 170)
+        Me.tNeededGain.Name = "tNeededGain"
+        Me.tNeededGain.Size = New Size(90, 20)
+        Me.Label64.Location = New Point(8, 199)
         Me.Label64.Name = "Label64"
         Me.Label64.Size = New Size(140, 18)
-        Me.Label64.Text = "Pole (Hz)"
-        Me.tPole.Location = New Point(150, 220)
-        Me.tPole.Name = "tPole"
-        Me.tPole.Size = New Size(90, 20)
-        Me.Label65.Location = New Point(8, 249)
+        Me.Label64.Text = "Needed boost (deg)"
+        Me.tNeededBoost.ReadOnly = True
+        Me.tNeededBoost.Location = New Point(150, 196)
+        Me.tNeededBoost.Name = "tNeededBoost"
+        Me.tNeededBoost.Size = New Size(90, 20)
+        Me.Label65.Location = New Point(8, 225)
         Me.Label65.Name = "Label65"
         Me.Label65.Size = New Size(140, 18)
-        Me.Label65.Text = "Zero (Hz)"
-        Me.tZero.Location = New Point(150, 246)
+        Me.Label65.Text = "Pole (Hz)"
+        Me.tPole.Location = New Point(150, 222)
+        Me.tPole.Name = "tPole"
+        Me.tPole.Size = New Size(90, 20)
+        Me.Label66.Location = New Point(8, 251)
+        Me.Label66.Name = "Label66"
+        Me.Label66.Size = New Size(140, 18)
+        Me.Label66.Text = "Zero (Hz)"
+        Me.tZero.Location = New Point(150, 248)
         Me.tZero.Name = "tZero"
         Me.tZero.Size = New Size(90, 20)
-        Me.CommandButton1.Location = New Point(8, 272)
+        Me.CommandButton1.Location = New Point(8, 274)
         Me.CommandButton1.Name = "CommandButton1"
         Me.CommandButton1.Size = New Size(232, 24)
         Me.CommandButton1.Text = "Update pole and zero"
-        Me.lLoopFopto.Location = New Point(8, 302)
+        Me.lLoopFopto.Location = New Point(8, 304)
         Me.lLoopFopto.Name = "lLoopFopto"
         Me.lLoopFopto.Size = New Size(232, 100)
         Me.lLoopFopto.Text = ""
@@ -1003,110 +1008,110 @@ Partial Class Form1
         Me.Chart3.Location = New Point(250, 8)
         Me.Chart3.Name = "Chart3"
         Me.Chart3.Size = New Size(720, 560)
-        Me.Label66.Location = New Point(8, 13)
-        Me.Label66.Name = "Label66"
-        Me.Label66.Size = New Size(140, 18)
-        Me.Label66.Text = "Rpullup (kOhm)"
+        Me.Label67.Location = New Point(8, 13)
+        Me.Label67.Name = "Label67"
+        Me.Label67.Size = New Size(140, 18)
+        Me.Label67.Text = "Rpullup (kOhm)"
         Me.tRpullupOpto.ReadOnly = True
         Me.tRpullupOpto.Location = New Point(150, 10)
         Me.tRpullupOpto.Name = "tRpullupOpto"
         Me.tRpullupOpto.Size = New Size(90, 20)
-        Me.Label67.Location = New Point(8, 39)
-        Me.Label67.Name = "Label67"
-        Me.Label67.Size = New Size(140, 18)
-        Me.Label67.Text = "Ibias (uA)"
+        Me.Label68.Location = New Point(8, 39)
+        Me.Label68.Name = "Label68"
+        Me.Label68.Size = New Size(140, 18)
+        Me.Label68.Text = "Ibias (uA)"
         Me.tIbias.Location = New Point(150, 36)
         Me.tIbias.Name = "tIbias"
         Me.tIbias.Size = New Size(90, 20)
-        Me.Label68.Location = New Point(8, 65)
-        Me.Label68.Name = "Label68"
-        Me.Label68.Size = New Size(140, 18)
-        Me.Label68.Text = "Reference"
+        Me.Label69.Location = New Point(8, 65)
+        Me.Label69.Name = "Label69"
+        Me.Label69.Size = New Size(140, 18)
+        Me.Label69.Text = "Reference"
         Me.tTL431.ReadOnly = True
         Me.tTL431.Location = New Point(150, 62)
         Me.tTL431.Name = "tTL431"
         Me.tTL431.Size = New Size(90, 20)
-        Me.Label69.Location = New Point(8, 91)
-        Me.Label69.Name = "Label69"
-        Me.Label69.Size = New Size(140, 18)
-        Me.Label69.Text = "Rlower (kOhm)"
+        Me.Label70.Location = New Point(8, 91)
+        Me.Label70.Name = "Label70"
+        Me.Label70.Size = New Size(140, 18)
+        Me.Label70.Text = "Rlower (kOhm)"
         Me.tRlower.ReadOnly = True
         Me.tRlower.Location = New Point(150, 88)
         Me.tRlower.Name = "tRlower"
         Me.tRlower.Size = New Size(90, 20)
-        Me.Label70.Location = New Point(8, 117)
-        Me.Label70.Name = "Label70"
-        Me.Label70.Size = New Size(140, 18)
-        Me.Label70.Text = "Rupper (kOhm)"
+        Me.Label71.Location = New Point(8, 117)
+        Me.Label71.Name = "Label71"
+        Me.Label71.Size = New Size(140, 18)
+        Me.Label71.Text = "Rupper (kOhm)"
         Me.tRupper.ReadOnly = True
         Me.tRupper.Location = New Point(150, 114)
         Me.tRupper.Name = "tRupper"
         Me.tRupper.Size = New Size(90, 20)
-        Me.Label71.Location = New Point(8, 143)
-        Me.Label71.Name = "Label71"
-        Me.Label71.Size = New Size(140, 18)
-        Me.Label71.Text = "Rled (kOhm)"
+        Me.Label72.Location = New Point(8, 143)
+        Me.Label72.Name = "Label72"
+        Me.Label72.Size = New Size(140, 18)
+        Me.Label72.Text = "Rled (kOhm)"
         Me.tRled.ReadOnly = True
         Me.tRled.Location = New Point(150, 140)
         Me.tRled.Name = "tRled"
         Me.tRled.Size = New Size(90, 20)
-        Me.Label72.Location = New Point(8, 169)
-        Me.Label72.Name = "Label72"
-        Me.Label72.Size = New Size(140, 18)
-        Me.Label72.Text = "Czero (nF)"
+        Me.Label73.Location = New Point(8, 169)
+        Me.Label73.Name = "Label73"
+        Me.Label73.Size = New Size(140, 18)
+        Me.Label73.Text = "Czero (nF)"
         Me.tCzero.ReadOnly = True
         Me.tCzero.Location = New Point(150, 166)
         Me.tCzero.Name = "tCzero"
         Me.tCzero.Size = New Size(90, 20)
-        Me.Label73.Location = New Point(8, 195)
-        Me.Label73.Name = "Label73"
-        Me.Label73.Size = New Size(140, 18)
-        Me.Label73.Text = "Cpole (nF)"
+        Me.Label74.Location = New Point(8, 195)
+        Me.Label74.Name = "Label74"
+        Me.Label74.Size = New Size(140, 18)
+        Me.Label74.Text = "Cpole (nF)"
         Me.tCpole.ReadOnly = True
         Me.tCpole.Location = New Point(150, 192)
         Me.tCpole.Name = "tCpole"
         Me.tCpole.Size = New Size(90, 20)
-        Me.Label74.Location = New Point(8, 13)
-        Me.Label74.Name = "Label74"
-        Me.Label74.Size = New Size(140, 18)
-        Me.Label74.Text = "Crossover fc (Hz)"
+        Me.Label75.Location = New Point(8, 13)
+        Me.Label75.Name = "Label75"
+        Me.Label75.Size = New Size(140, 18)
+        Me.Label75.Text = "Design fc (Hz)"
         Me.tFinalFc.ReadOnly = True
         Me.tFinalFc.Location = New Point(150, 10)
         Me.tFinalFc.Name = "tFinalFc"
         Me.tFinalFc.Size = New Size(90, 20)
-        Me.Label75.Location = New Point(8, 39)
-        Me.Label75.Name = "Label75"
-        Me.Label75.Size = New Size(140, 18)
-        Me.Label75.Text = "Phase margin (deg)"
+        Me.Label76.Location = New Point(8, 39)
+        Me.Label76.Name = "Label76"
+        Me.Label76.Size = New Size(140, 18)
+        Me.Label76.Text = "Design PM (deg)"
         Me.tPhaseMargin.ReadOnly = True
         Me.tPhaseMargin.Location = New Point(150, 36)
         Me.tPhaseMargin.Name = "tPhaseMargin"
         Me.tPhaseMargin.Size = New Size(90, 20)
-        Me.Label76.Location = New Point(8, 65)
-        Me.Label76.Name = "Label76"
-        Me.Label76.Size = New Size(140, 18)
-        Me.Label76.Text = "Vbulk (V)"
+        Me.Label77.Location = New Point(8, 65)
+        Me.Label77.Name = "Label77"
+        Me.Label77.Size = New Size(140, 18)
+        Me.Label77.Text = "Vbulk (V)"
         Me.tVbulkFP.Location = New Point(150, 62)
         Me.tVbulkFP.Name = "tVbulkFP"
         Me.tVbulkFP.Size = New Size(90, 20)
-        Me.Label77.Location = New Point(8, 91)
-        Me.Label77.Name = "Label77"
-        Me.Label77.Size = New Size(140, 18)
-        Me.Label77.Text = "Iout (A)"
+        Me.Label78.Location = New Point(8, 91)
+        Me.Label78.Name = "Label78"
+        Me.Label78.Size = New Size(140, 18)
+        Me.Label78.Text = "Iout (A)"
         Me.tIoutFP.Location = New Point(150, 88)
         Me.tIoutFP.Name = "tIoutFP"
         Me.tIoutFP.Size = New Size(90, 20)
-        Me.Label78.Location = New Point(8, 117)
-        Me.Label78.Name = "Label78"
-        Me.Label78.Size = New Size(140, 18)
-        Me.Label78.Text = "Resr (mOhm)"
+        Me.Label79.Location = New Point(8, 117)
+        Me.Label79.Name = "Label79"
+        Me.Label79.Size = New Size(140, 18)
+        Me.Label79.Text = "Resr (mOhm)"
         Me.tResrFP.Location = New Point(150, 114)
         Me.tResrFP.Name = "tResrFP"
         Me.tResrFP.Size = New Size(90, 20)
-        Me.Label79.Location = New Point(8, 143)
-        Me.Label79.Name = "Label79"
-        Me.Label79.Size = New Size(140, 18)
-        Me.Label79.Text = "CTR (%)"
+        Me.Label80.Location = New Point(8, 143)
+        Me.Label80.Name = "Label80"
+        Me.Label80.Size = New Size(140, 18)
+        Me.Label80.Text = "CTR (%)"
         Me.tCTRFP.Location = New Point(150, 140)
         Me.tCTRFP.Name = "tCTRFP"
         Me.tCTRFP.Size = New Size(90, 20)
@@ -1126,26 +1131,26 @@ Partial Class Form1
         Me.lIoutCritFP.Name = "lIoutCritFP"
         Me.lIoutCritFP.Size = New Size(232, 20)
         Me.lIoutCritFP.Text = ""
-        Me.Label80.Location = New Point(8, 271)
-        Me.Label80.Name = "Label80"
-        Me.Label80.Size = New Size(140, 18)
-        Me.Label80.Text = "Duty cycle (%)"
+        Me.Label81.Location = New Point(8, 271)
+        Me.Label81.Name = "Label81"
+        Me.Label81.Size = New Size(140, 18)
+        Me.Label81.Text = "Duty cycle (%)"
         Me.tDutyCycleFP.ReadOnly = True
         Me.tDutyCycleFP.Location = New Point(150, 268)
         Me.tDutyCycleFP.Name = "tDutyCycleFP"
         Me.tDutyCycleFP.Size = New Size(90, 20)
-        Me.Label81.Location = New Point(8, 297)
-        Me.Label81.Name = "Label81"
-        Me.Label81.Size = New Size(140, 18)
-        Me.Label81.Text = "Crossover fc (Hz)"
+        Me.Label82.Location = New Point(8, 297)
+        Me.Label82.Name = "Label82"
+        Me.Label82.Size = New Size(140, 18)
+        Me.Label82.Text = "Crossover here (Hz)"
         Me.tFinalFcFP.ReadOnly = True
         Me.tFinalFcFP.Location = New Point(150, 294)
         Me.tFinalFcFP.Name = "tFinalFcFP"
         Me.tFinalFcFP.Size = New Size(90, 20)
-        Me.Label82.Location = New Point(8, 323)
-        Me.Label82.Name = "Label82"
-        Me.Label82.Size = New Size(140, 18)
-        Me.Label82.Text = "Phase margin (deg)"
+        Me.Label83.Location = New Point(8, 323)
+        Me.Label83.Name = "Label83"
+        Me.Label83.Size = New Size(140, 18)
+        Me.Label83.Text = "PM here (deg)"
         Me.tPhaseMarginFP.ReadOnly = True
         Me.tPhaseMarginFP.Location = New Point(150, 320)
         Me.tPhaseMarginFP.Name = "tPhaseMarginFP"
@@ -1317,62 +1322,63 @@ Partial Class Form1
         Me.TabRamp3.Controls.Add(Me.tRramp1271)
         Me.TabPage4.Controls.Add(Me.Label58)
         Me.TabPage4.Controls.Add(Me.tFc)
-        Me.TabPage4.Controls.Add(Me.lFcMaxLoop)
         Me.TabPage4.Controls.Add(Me.Label59)
+        Me.TabPage4.Controls.Add(Me.lFcMaxLoop)
+        Me.TabPage4.Controls.Add(Me.Label60)
         Me.TabPage4.Controls.Add(Me.tPM)
         Me.TabPage4.Controls.Add(Me.CbutUpdateLoop)
-        Me.TabPage4.Controls.Add(Me.Label60)
-        Me.TabPage4.Controls.Add(Me.tModLoop)
         Me.TabPage4.Controls.Add(Me.Label61)
-        Me.TabPage4.Controls.Add(Me.tArgLoop)
+        Me.TabPage4.Controls.Add(Me.tModLoop)
         Me.TabPage4.Controls.Add(Me.Label62)
-        Me.TabPage4.Controls.Add(Me.tNeededGain)
+        Me.TabPage4.Controls.Add(Me.tArgLoop)
         Me.TabPage4.Controls.Add(Me.Label63)
-        Me.TabPage4.Controls.Add(Me.tNeededBoost)
+        Me.TabPage4.Controls.Add(Me.tNeededGain)
         Me.TabPage4.Controls.Add(Me.Label64)
-        Me.TabPage4.Controls.Add(Me.tPole)
+        Me.TabPage4.Controls.Add(Me.tNeededBoost)
         Me.TabPage4.Controls.Add(Me.Label65)
+        Me.TabPage4.Controls.Add(Me.tPole)
+        Me.TabPage4.Controls.Add(Me.Label66)
         Me.TabPage4.Controls.Add(Me.tZero)
         Me.TabPage4.Controls.Add(Me.CommandButton1)
         Me.TabPage4.Controls.Add(Me.lLoopFopto)
         Me.TabPage4.Controls.Add(Me.Chart3)
-        Me.TabPage5.Controls.Add(Me.Label66)
-        Me.TabPage5.Controls.Add(Me.tRpullupOpto)
         Me.TabPage5.Controls.Add(Me.Label67)
-        Me.TabPage5.Controls.Add(Me.tIbias)
+        Me.TabPage5.Controls.Add(Me.tRpullupOpto)
         Me.TabPage5.Controls.Add(Me.Label68)
-        Me.TabPage5.Controls.Add(Me.tTL431)
+        Me.TabPage5.Controls.Add(Me.tIbias)
         Me.TabPage5.Controls.Add(Me.Label69)
-        Me.TabPage5.Controls.Add(Me.tRlower)
+        Me.TabPage5.Controls.Add(Me.tTL431)
         Me.TabPage5.Controls.Add(Me.Label70)
-        Me.TabPage5.Controls.Add(Me.tRupper)
+        Me.TabPage5.Controls.Add(Me.tRlower)
         Me.TabPage5.Controls.Add(Me.Label71)
-        Me.TabPage5.Controls.Add(Me.tRled)
+        Me.TabPage5.Controls.Add(Me.tRupper)
         Me.TabPage5.Controls.Add(Me.Label72)
-        Me.TabPage5.Controls.Add(Me.tCzero)
+        Me.TabPage5.Controls.Add(Me.tRled)
         Me.TabPage5.Controls.Add(Me.Label73)
+        Me.TabPage5.Controls.Add(Me.tCzero)
+        Me.TabPage5.Controls.Add(Me.Label74)
         Me.TabPage5.Controls.Add(Me.tCpole)
-        Me.TabPage6.Controls.Add(Me.Label74)
-        Me.TabPage6.Controls.Add(Me.tFinalFc)
         Me.TabPage6.Controls.Add(Me.Label75)
-        Me.TabPage6.Controls.Add(Me.tPhaseMargin)
+        Me.TabPage6.Controls.Add(Me.tFinalFc)
         Me.TabPage6.Controls.Add(Me.Label76)
-        Me.TabPage6.Controls.Add(Me.tVbulkFP)
+        Me.TabPage6.Controls.Add(Me.tPhaseMargin)
         Me.TabPage6.Controls.Add(Me.Label77)
-        Me.TabPage6.Controls.Add(Me.tIoutFP)
+        Me.TabPage6.Controls.Add(Me.tVbulkFP)
         Me.TabPage6.Controls.Add(Me.Label78)
-        Me.TabPage6.Controls.Add(Me.tResrFP)
+        Me.TabPage6.Controls.Add(Me.tIoutFP)
         Me.TabPage6.Controls.Add(Me.Label79)
+        Me.TabPage6.Controls.Add(Me.tResrFP)
+        Me.TabPage6.Controls.Add(Me.Label80)
         Me.TabPage6.Controls.Add(Me.tCTRFP)
         Me.TabPage6.Controls.Add(Me.CbutUpdateFinal)
         Me.TabPage6.Controls.Add(Me.lOperModeFP)
         Me.TabPage6.Controls.Add(Me.lVbulkCritFP)
         Me.TabPage6.Controls.Add(Me.lIoutCritFP)
-        Me.TabPage6.Controls.Add(Me.Label80)
-        Me.TabPage6.Controls.Add(Me.tDutyCycleFP)
         Me.TabPage6.Controls.Add(Me.Label81)
-        Me.TabPage6.Controls.Add(Me.tFinalFcFP)
+        Me.TabPage6.Controls.Add(Me.tDutyCycleFP)
         Me.TabPage6.Controls.Add(Me.Label82)
+        Me.TabPage6.Controls.Add(Me.tFinalFcFP)
+        Me.TabPage6.Controls.Add(Me.Label83)
         Me.TabPage6.Controls.Add(Me.tPhaseMarginFP)
         Me.TabPage6.Controls.Add(Me.lCursor3)
         Me.TabPage6.Controls.Add(Me.Chart4)
@@ -1568,21 +1574,22 @@ Partial Class Form1
     Friend WithEvents lCursor2 As Label
     Friend WithEvents Label58 As Label
     Friend WithEvents tFc As TextBox
-    Friend WithEvents lFcMaxLoop As Label
     Friend WithEvents Label59 As Label
+    Friend WithEvents lFcMaxLoop As Label
+    Friend WithEvents Label60 As Label
     Friend WithEvents tPM As TextBox
     Friend WithEvents CbutUpdateLoop As Button
-    Friend WithEvents Label60 As Label
-    Friend WithEvents tModLoop As TextBox
     Friend WithEvents Label61 As Label
-    Friend WithEvents tArgLoop As TextBox
+    Friend WithEvents tModLoop As TextBox
     Friend WithEvents Label62 As Label
-    Friend WithEvents tNeededGain As TextBox
+    Friend WithEvents tArgLoop As TextBox
     Friend WithEvents Label63 As Label
-    Friend WithEvents tNeededBoost As TextBox
+    Friend WithEvents tNeededGain As TextBox
     Friend WithEvents Label64 As Label
-    Friend WithEvents tPole As TextBox
+    Friend WithEvents tNeededBoost As TextBox
     Friend WithEvents Label65 As Label
+    Friend WithEvents tPole As TextBox
+    Friend WithEvents Label66 As Label
     Friend WithEvents tZero As TextBox
     Friend WithEvents CommandButton1 As Button
     Friend WithEvents lLoopFopto As Label
@@ -1593,43 +1600,43 @@ Partial Class Form1
     Friend WithEvents Chart3Series1 As DataVisualization.Charting.Series
     Friend WithEvents Chart3Series2 As DataVisualization.Charting.Series
     Friend WithEvents Chart3Series3 As DataVisualization.Charting.Series
-    Friend WithEvents Label66 As Label
-    Friend WithEvents tRpullupOpto As TextBox
     Friend WithEvents Label67 As Label
-    Friend WithEvents tIbias As TextBox
+    Friend WithEvents tRpullupOpto As TextBox
     Friend WithEvents Label68 As Label
-    Friend WithEvents tTL431 As TextBox
+    Friend WithEvents tIbias As TextBox
     Friend WithEvents Label69 As Label
-    Friend WithEvents tRlower As TextBox
+    Friend WithEvents tTL431 As TextBox
     Friend WithEvents Label70 As Label
-    Friend WithEvents tRupper As TextBox
+    Friend WithEvents tRlower As TextBox
     Friend WithEvents Label71 As Label
-    Friend WithEvents tRled As TextBox
+    Friend WithEvents tRupper As TextBox
     Friend WithEvents Label72 As Label
-    Friend WithEvents tCzero As TextBox
+    Friend WithEvents tRled As TextBox
     Friend WithEvents Label73 As Label
-    Friend WithEvents tCpole As TextBox
+    Friend WithEvents tCzero As TextBox
     Friend WithEvents Label74 As Label
-    Friend WithEvents tFinalFc As TextBox
+    Friend WithEvents tCpole As TextBox
     Friend WithEvents Label75 As Label
-    Friend WithEvents tPhaseMargin As TextBox
+    Friend WithEvents tFinalFc As TextBox
     Friend WithEvents Label76 As Label
-    Friend WithEvents tVbulkFP As TextBox
+    Friend WithEvents tPhaseMargin As TextBox
     Friend WithEvents Label77 As Label
-    Friend WithEvents tIoutFP As TextBox
+    Friend WithEvents tVbulkFP As TextBox
     Friend WithEvents Label78 As Label
-    Friend WithEvents tResrFP As TextBox
+    Friend WithEvents tIoutFP As TextBox
     Friend WithEvents Label79 As Label
+    Friend WithEvents tResrFP As TextBox
+    Friend WithEvents Label80 As Label
     Friend WithEvents tCTRFP As TextBox
     Friend WithEvents CbutUpdateFinal As Button
     Friend WithEvents lOperModeFP As Label
     Friend WithEvents lVbulkCritFP As Label
     Friend WithEvents lIoutCritFP As Label
-    Friend WithEvents Label80 As Label
-    Friend WithEvents tDutyCycleFP As TextBox
     Friend WithEvents Label81 As Label
-    Friend WithEvents tFinalFcFP As TextBox
+    Friend WithEvents tDutyCycleFP As TextBox
     Friend WithEvents Label82 As Label
+    Friend WithEvents tFinalFcFP As TextBox
+    Friend WithEvents Label83 As Label
     Friend WithEvents tPhaseMarginFP As TextBox
     Friend WithEvents lCursor3 As Label
     Friend WithEvents Chart4 As DataVisualization.Charting.Chart

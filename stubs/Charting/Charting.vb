@@ -29,7 +29,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             For a As Integer = 0 To ChartAreas.Count - 1
                 Dim area As ChartArea = ChartAreas(a)
                 Dim shown = Series.Where(Function(s) s.ChartArea = area.Name OrElse (s.ChartArea = "" AndAlso area Is ChartAreas(0))).ToList()
-                area.Paint(e.Graphics, New Rectangle(45, a * band + 8, Width - 60, band - 30), shown, Function(s) If(s.Color.IsEmpty, Palette(Series.IndexOf(s) Mod Palette.Length), s.Color))
+                area.Paint(e.Graphics, New Rectangle(45, a * band + 8, Width - 75, band - 30), shown, Function(s) If(s.Color.IsEmpty, Palette(Series.IndexOf(s) Mod Palette.Length), s.Color))
             Next
         End Sub
     End Class
