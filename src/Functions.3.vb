@@ -45,6 +45,8 @@ Partial Module Functions
         ' e.g. MaxFc = 1234.56 gives 1233.6 Hz.
         If SMPS.Mode.MaxFc < SMPS.Vars.PowerStageFC Then
             SMPS.Vars.PowerStageFC = Round(SMPS.Mode.MaxFc, 1) - 1
+            ' Shown again, since the fc markers on Chart1 are placed from this box.
+            Form1.tFcMaxUse.Text = SMPS.Vars.PowerStageFC
         End If
 
         Form1.lFcMax.Text = "The maximum crossover frequency allowed by the system is : " & (Round(SMPS.Mode.MaxFc, 1) - 1) & " Hz"

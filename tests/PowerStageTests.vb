@@ -80,6 +80,7 @@ Public Class PowerStageTests
         Press(form, form.CbutUpdateFirstFc)
         Dim shown As Double = Math.Round(SMPS.Mode.MaxFc, 1) - 1
         Assert.Equal(shown, SMPS.Vars.PowerStageFC)
+        Assert.Equal(CStr(shown), form.tFcMaxUse.Text)
         Assert.EndsWith(": " & shown & " Hz", form.lFcMax.Text)
         Assert.Equal(CStr(Math.Round(SMPS.Mode.modulek(shown), 1)), form.tMod.Text)
     End Sub
