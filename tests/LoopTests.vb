@@ -13,6 +13,7 @@ Public Class LoopTests
         Assert.InRange(pole * zero / (fc * fc), 0.999, 1.001)
         Assert.Equal(CStr(Math.Round(SMPS.FinalComp.PhaseMargin(SMPS.LoopControl.FcArg, SMPS.LoopControl.argument(fc)), 1)), form.tPhaseMargin.Text)
         Assert.Equal(450, form.Chart3.Series(1).Points.Count)
+        Assert.Equal(1 / (2 * Math.PI * 20000 * (0.0000000001 + 1 / (2 * Math.PI * 6000 * 20000))), SMPS.LoopControl.Fpk1Max, 6)
         Assert.Equal({"TL431", "10"}, {form.tTL431.Text, form.tRlower.Text})
         Assert.Equal(Color.Gainsboro, form.CbutUpdateLoop.BackColor)
     End Sub
