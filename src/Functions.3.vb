@@ -41,76 +41,76 @@ Partial Module Functions
 
         SMPS.Init()
 
-        ' This must follow SMPS.Init, which yields MaxFc. It keeps the crossover below the limit,
-        ' e.g. MaxFc = 1234.56 gives 1233.6 Hz.
-        If SMPS.Mode.MaxFc < SMPS.Vars.PowerStageFC Then
-            SMPS.Vars.PowerStageFC = Round(SMPS.Mode.MaxFc, 1) - 1
-            ' Shown again, since the fc markers on Chart1 are placed from this box.
-            Form1.tFcMaxUse.Text = SMPS.Vars.PowerStageFC
-        End If
+        ' If either check fails, every tab past the first is disabled and TabPage1 is selected
+        ' again.
+        If SMPS.Vars.RegOk Then
+            ' This must follow SMPS.Init, which yields MaxFc. It keeps the crossover below the limit,
+            ' e.g. MaxFc = 1234.56 gives 1233.6 Hz.
+            If SMPS.Mode.MaxFc < SMPS.Vars.PowerStageFC Then
+                SMPS.Vars.PowerStageFC = Round(SMPS.Mode.MaxFc, 1) - 1
+                ' Shown again, since the fc markers on Chart1 are placed from this box.
+                Form1.tFcMaxUse.Text = SMPS.Vars.PowerStageFC
+            End If
 
-        Form1.lFcMax.Text = "The maximum crossover frequency allowed by the system is : " & (Round(SMPS.Mode.MaxFc, 1) - 1) & " Hz"
-        Form1.lFcMaxLoop.Text = (Round(SMPS.Mode.MaxFc, 1) - 1) & " Hz)"
+            Form1.lFcMax.Text = "The maximum crossover frequency allowed by the system is : " & (Round(SMPS.Mode.MaxFc, 1) - 1) & " Hz"
+            Form1.lFcMaxLoop.Text = (Round(SMPS.Mode.MaxFc, 1) - 1) & " Hz)"
 
-        Form1.lVbulkCrit.Text = "Iout = " & SMPS.Vars.Iout & " A => Vbulk, crit. = " & Round(SMPS.Vars.VbulkCrit, 1) & " V"
-        Form1.lIoutCrit.Text = "Vbulk = " & SMPS.Vars.Vbulk & " V => Iout, crit. = " & Round(SMPS.Vars.IoutCrit, 1) & " A"
+            Form1.lVbulkCrit.Text = "Iout = " & SMPS.Vars.Iout & " A => Vbulk, crit. = " & Round(SMPS.Vars.VbulkCrit, 1) & " V"
+            Form1.lIoutCrit.Text = "Vbulk = " & SMPS.Vars.Vbulk & " V => Iout, crit. = " & Round(SMPS.Vars.IoutCrit, 1) & " A"
 
 
-        ' This uses the clamped crossover frequency, so it has to stay after the clamp.
-        ModArgCompute(SMPS.Vars.PowerStageFC, Form1.tMod.Text, Form1.tArg.Text)
+            ' This uses the clamped crossover frequency, so it has to stay after the clamp.
+            ModArgCompute(SMPS.Vars.PowerStageFC, Form1.tMod.Text, Form1.tArg.Text)
 
-        test1(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
+            test1(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
 
-        Form1.tG0.Text = Round(SMPS.Mode.GoDb, 1)
-        Form1.tFz1.Text = Round(SMPS.Mode.fz1, 1)
-        Form1.tFz2.Text = Round(SMPS.Mode.fz2, 1)
-        Form1.tFp1.Text = Round(SMPS.Mode.fp1, 1)
+            Form1.tG0.Text = Round(SMPS.Mode.GoDb, 1)
+            Form1.tFz1.Text = Round(SMPS.Mode.fz1, 1)
+            Form1.tFz2.Text = Round(SMPS.Mode.fz2, 1)
+            Form1.tFp1.Text = Round(SMPS.Mode.fp1, 1)
 
-        ' Mode is True for CCM. Fz3 and Qp only exist in CCM, and Fp2 then shows Fn.
-        If SMPS.Vars.Mode Then
-            Form1.lOperMode.Text = "CCM"
-            Form1.tFz3.Enabled = True
-            Form1.tFz3.Text = Round(SMPS.Mode.fz3, 1)
+            ' Mode is True for CCM. Fz3 and Qp only exist in CCM, and Fp2 then shows Fn.
+            If SMPS.Vars.Mode Then
+                Form1.lOperMode.Text = "CCM"
+                Form1.tFz3.Enabled = True
+                Form1.tFz3.Text = Round(SMPS.Mode.fz3, 1)
 
-            Form1.tQp.Enabled = True
-            Form1.tQp.Text = Round(SMPS.Mode.Qp, 2)
+                Form1.tQp.Enabled = True
+                Form1.tQp.Text = Round(SMPS.Mode.Qp, 2)
 
-            Form1.tFp2.Text = SMPS.Mode.Fn
+                Form1.tFp2.Text = SMPS.Mode.Fn
 
-            ' Ramp compensation is only offered when Qp is at least 1. The reference Mc grows with
-            ' duty cycle, e.g. D = 0.5 gives about 1.64.
-            If SMPS.Mode.Qp >= 1 Then
-                OrigRampCompMc = (0.8183098861837907 / (1 - SMPS.Mode.D))
-                ' The ramp field is reset to 0 before RampCompUpdate reads it.
-                Form1.tRampComp.Text = 0
-                RampCompUpdate(SMPS.Vars.PowerStageFC)
-                Form1.TabControl1.TabPages(2).Enabled = True
-                Form1.TabControl1.SelectTab("TabPage2")
+                ' Ramp compensation is only offered when Qp is at least 1. The reference Mc grows with
+                ' duty cycle, e.g. D = 0.5 gives about 1.64.
+                If SMPS.Mode.Qp >= 1 Then
+                    OrigRampCompMc = (0.8183098861837907 / (1 - SMPS.Mode.D))
+                    ' The ramp field is reset to 0 before RampCompUpdate reads it.
+                    Form1.tRampComp.Text = 0
+                    RampCompUpdate(SMPS.Vars.PowerStageFC)
+                    Form1.TabControl1.TabPages(2).Enabled = True
+                    Form1.TabControl1.SelectTab("TabPage2")
+                Else
+                    Form1.TabControl1.TabPages(2).Enabled = False
+                    Form1.TabControl2.TabPages(1).Enabled = False
+                    Form1.TabControl2.TabPages(2).Enabled = False
+                    Form1.TabControl2.TabPages(3).Enabled = False
+                End If
             Else
+                Form1.lOperMode.Text = "DCM"
                 Form1.TabControl1.TabPages(2).Enabled = False
                 Form1.TabControl2.TabPages(1).Enabled = False
                 Form1.TabControl2.TabPages(2).Enabled = False
                 Form1.TabControl2.TabPages(3).Enabled = False
+                Form1.tFz3.Enabled = False
+                Form1.tFz3.Text = "N/A"
+                Form1.tQp.Enabled = False
+                Form1.tQp.Text = "N/A"
+                Form1.tFp2.Text = Round(SMPS.Mode.fp2, 1)
             End If
-        Else
-            Form1.lOperMode.Text = "DCM"
-            Form1.TabControl1.TabPages(2).Enabled = False
-            Form1.TabControl2.TabPages(1).Enabled = False
-            Form1.TabControl2.TabPages(2).Enabled = False
-            Form1.TabControl2.TabPages(3).Enabled = False
-            Form1.tFz3.Enabled = False
-            Form1.tFz3.Text = "N/A"
-            Form1.tQp.Enabled = False
-            Form1.tQp.Text = "N/A"
-            Form1.tFp2.Text = Round(SMPS.Mode.fp2, 1)
-        End If
 
-        ' D is rounded before scaling, so it is shown in whole percent: 0.4567 shows as 46.
-        Form1.tDutyCycle.Text = Round(SMPS.Mode.D, 2) * 100
+            ' D is rounded before scaling, so it is shown in whole percent: 0.4567 shows as 46.
+            Form1.tDutyCycle.Text = Round(SMPS.Mode.D, 2) * 100
 
-        ' If either check fails, every tab past the first is disabled and TabPage1 is selected
-        ' again.
-        If SMPS.Vars.RegOk Then
             If SMPS.Vars.CompOk Then
                 SMPS.Vars.LoopUser = False
 

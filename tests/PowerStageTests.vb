@@ -50,10 +50,19 @@ Public Class PowerStageTests
         form.tVout.Text = "3"
         Press(form, form.CbutValidSpec)
         Assert.True(SMPS.Vars.TLV431)
+        ' The design before Vout 2 is DCM, the mode that Vout 2 would give is CCM.
+        form.tLp.Text = "200"
+        Press(form, form.CbutValidSpec)
+        Assert.Equal("DCM", form.lOperMode.Text)
         form.tVout.Text = "2"
         Assert.Equal(1, BoxesClosed(Sub() Press(form, form.CbutValidSpec)))
         Assert.False(SMPS.Vars.RegOk)
+        Assert.True(SMPS.Vars.Mode)
         Assert.Equal({True, False, False, False, False, False, False}, form.TabControl1.TabPages.Cast(Of TabPage)().Select(Function(p) p.Enabled))
+        form.tVout.Text = "19"
+        form.tLp.Text = "750"
+        Press(form, form.CbutValidSpec)
+        Assert.Equal({"CCM", "48", "-11.6"}, {form.lOperMode.Text, form.tDutyCycle.Text, form.tModLoop.Text})
     End Sub
 
     <Fact>
