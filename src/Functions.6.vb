@@ -65,6 +65,12 @@ Partial Module Functions
         Form1.lLoopFopto.ForeColor = Color.Black
         Form1.lLoopFopto.Text = "Crossover frequency's pole is more than 100 Hz under Optocoupler's pole."
         While (loopfopto <= 100)
+            ' A typed pole stays as typed: lowering the crossover would not move it.
+            If SMPS.Vars.LoopUser Then
+                Form1.lLoopFopto.Text = "The compensator pole is currently beyond the optocoupler pole."
+                Form1.lLoopFopto.ForeColor = Color.Red
+                Exit While
+            End If
             ' Each pass lowers the crossover by 10 Hz and recomputes gain and phase there before
             ' Init().
             SMPS.Vars.LoopFC = SMPS.Vars.LoopFC - 10
