@@ -44,13 +44,15 @@ Partial Module Functions
         SMPS.Vars.Vbulk = CDbl(Form1.tVbulk.Text)
         SMPS.Vars.Resr = Form1.tResr.Text / 1000
         SMPS.Vars.CTR = Form1.tCTR.Text / 100
-        ' Mc is forced to 1 only for the power-stage computation and plot, then restored.
+        ' Mc is forced to 1 only for the power-stage computation and plot, then restored and the
+        ' mode computed again with it, so that the loop sees the ramp.
         Dim temp As Object = SMPS.Vars.Mc
         SMPS.Vars.Mc = 1
         SMPS.Init()
         ModArgCompute(SMPS.Vars.PowerStageFC, Form1.tMod.Text, Form1.tArg.Text)
         test1(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
         SMPS.Vars.Mc = temp
+        SMPS.Mode.Init()
     End Sub
 
 End Module

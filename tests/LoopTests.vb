@@ -4,6 +4,10 @@ Public Class LoopTests
     Sub UpdateLoopPlacesPoleAndZeroAroundTheCrossover()
         Dim form As Form1 = LoadedForm()
         Press(form, form.CbutValidSpec)
+        ' Valid spec ends with Update final; the loop then still sees the ramp.
+        Dim arg As String = form.tArgLoop.Text
+        Press(form, form.CbutUpdateLoop)
+        Assert.Equal(arg, form.tArgLoop.Text)
         form.tPM.Text = "70"
         Press(form, form.CbutUpdateLoop)
         Dim fc As Double = SMPS.Vars.LoopFC
@@ -30,6 +34,14 @@ Public Class LoopTests
         Assert.Equal({3000.0, 300.0}, {CDbl(SMPS.LoopControl.fpk1), CDbl(SMPS.LoopControl.fzk1)})
         Assert.Equal(3000.0, SMPS.TL431.fpk1)
         Assert.Equal(CStr(Math.Round(SMPS.TL431.CpoleNorm.Value * 1000000000.0, 3)), form.tCpole.Text)
+        Assert.Equal(Color.Black, form.lLoopFopto.ForeColor)
+        ' A pole over the optocoupler's limit is kept as typed and shown in red.
+        Dim fc As Object = SMPS.Vars.LoopFC
+        form.tPole.Text = "6000"
+        Press(form, form.CommandButton1)
+        Assert.Equal({6000.0, 300.0}, {CDbl(SMPS.LoopControl.fpk1), CDbl(SMPS.LoopControl.fzk1)})
+        Assert.Equal({"6000", fc}, {form.tPole.Text, SMPS.Vars.LoopFC})
+        Assert.Equal(Color.Red, form.lLoopFopto.ForeColor)
     End Sub
 
     <Fact>

@@ -91,6 +91,9 @@ Public Class PowerStageTests
         Assert.Equal(shown, SMPS.Vars.PowerStageFC)
         Assert.Equal(CStr(shown), form.tFcMaxUse.Text)
         Assert.EndsWith(": " & shown & " Hz", form.lFcMax.Text)
+        ' The power stage box shows H(f) without the ramp, Mc = 1.
+        SMPS.Vars.Mc = 1
+        SMPS.Mode.Init()
         Assert.Equal(CStr(Math.Round(SMPS.Mode.modulek(shown), 1)), form.tMod.Text)
     End Sub
 
