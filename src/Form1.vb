@@ -20,24 +20,29 @@ Public Class Form1
     End Sub
 
     Public Sub CbutValidSpec_Enter() Handles CbutValidSpec.Click, CbutUpdateFirstFc.Click
+        If BadVal <> 0 Then Exit Sub
         InitAll(Nothing)
     End Sub
 
     Public Sub CbutUpdateFinal_Enter() Handles CbutUpdateFinal.Click
+        If BadVal <> 0 Then Exit Sub
         FunctionalPoint()
     End Sub
 
     Private Sub CbutRampCompUpdate_Click() Handles CbutRampCompUpdate.Click
+        If BadVal <> 0 Then Exit Sub
         RampCompUpdate(SMPS.Vars.PowerStageFC)
         BackColGrey(CbutRampCompUpdate)
     End Sub
 
     Private Sub CbutUpdateLoop_Click() Handles CbutUpdateLoop.Click
+        If BadVal <> 0 Then Exit Sub
         SMPS.Vars.LoopUser = False
         UpdateLoop()
     End Sub
 
     Private Sub CommandButton1_Click() Handles CommandButton1.Click
+        If BadVal <> 0 Then Exit Sub
         SMPS.Vars.LoopUser = True
         SMPS.Vars.LoopPole = CDbl(tPole.Text)
         SMPS.Vars.LoopZero = CDbl(tZero.Text)

@@ -53,6 +53,9 @@ Public Class FinalAndInputTests
         Assert.Equal(before + 1, BadVal)
         Assert.Equal(1, BoxesClosed(Sub() checkValVoid(form.tVout, 0)))
         Assert.Equal(before + 1, BadVal)
+        form.tLp.Text = "200"
+        Press(form, form.CbutValidSpec)
+        Assert.Equal({"CCM", "48"}, {form.lOperMode.Text, form.tDutyCycle.Text})
         form.tVout.Text = "19,"
         Assert.Equal("19" & Threading.Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator, form.tVout.Text)
         Assert.Equal(before, BadVal)
