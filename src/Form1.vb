@@ -27,6 +27,7 @@ Public Class Form1
     Public Sub CbutUpdateFinal_Enter() Handles CbutUpdateFinal.Click
         If BadVal <> 0 Then Exit Sub
         FunctionalPoint()
+        BackColGrey(CbutUpdateFinal)
     End Sub
 
     Private Sub CbutRampCompUpdate_Click() Handles CbutRampCompUpdate.Click

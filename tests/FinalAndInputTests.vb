@@ -4,10 +4,12 @@ Public Class FinalAndInputTests
     Sub UpdateFinalChecksTheLoopAtAnotherOperatingPoint()
         Dim form As Form1 = LoadedForm()
         Press(form, form.CbutValidSpec)
+        Assert.Equal(Color.Gainsboro, form.CbutUpdateFinal.BackColor)
         Dim nominal As String() = {form.tFinalFcFP.Text, form.tPhaseMarginFP.Text}
         form.tVbulkFP.Text = "370"
         form.tIoutFP.Text = "0.5"
         Press(form, form.CbutUpdateFinal)
+        Assert.Equal(Color.Gainsboro, form.CbutUpdateFinal.BackColor)
         Assert.Equal("DCM", form.lOperModeFP.Text)
         Assert.NotEqual(nominal(0), form.tFinalFcFP.Text)
         Assert.NotEqual(nominal(1), form.tPhaseMarginFP.Text)
