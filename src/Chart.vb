@@ -51,7 +51,7 @@ Module Chart
 
             'SYNCHRONISATION DES MARQUEURS SUR LE POINT FC (SUR CURSORS)
 
-            For k = TabFrequency.Min To 450
+            For k = 0 To Elements - 1
                 ' This is exact Double equality, so the trackbar moves only when fc is exactly a
                 ' tabulated frequency; otherwise it keeps its previous position.
                 If TabFrequency(k) = FcX Then
@@ -110,7 +110,7 @@ Module Chart
 
                 'SYNCHRONISATION DES MARQUEURS SUR LE POINT FC (SUR CURSORS)
 
-                For k = TabFrequency.Min To 450
+                For k = 0 To Elements - 1
                     If TabFrequency(k) = FcX Then
                         'AXE 10kHz A 1 MHz
                         Form1.TrackBar2.Value = k
@@ -221,8 +221,9 @@ Module Chart
             XMin = -XMin
             NewYMin = (YMin - XMin) / 10 'to have 10 intervals
         Else
+            XMin = Int((tabMinMax(0) - tabMinMax(0) * 0.1 - 10) / 10) * 10
             userchart.ChartAreas(0).AxisY.Minimum = XMin
-            NewYMin = (YMin + XMin) / 10 'to have 10 intervals
+            NewYMin = (YMin - XMin) / 10 'to have 10 intervals
         End If
         If NewYMin < 10 Then
             userchart.ChartAreas(0).AxisY.Interval = 10

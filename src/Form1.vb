@@ -4,7 +4,7 @@ Public Class Form1
         SMPS = New SMPSCore
 
         ' The tabulated frequencies in loadTab's order: TabPoint (10 to 99) over the decades 10^-1
-        ' to 10^3, 1 Hz to 99 kHz. Index 450 stays empty, since Plot2Chart's fc search reads it.
+        ' to 10^3, 1 Hz to 99 kHz. Index 450 stays empty, as in TabModule and TabArgument.
         TabPoint = Enumerable.Range(10, 90).ToArray()
         Elements = 5 * TabPoint.Length
         TabFrequency = New Object(Elements) {}

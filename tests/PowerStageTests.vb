@@ -95,6 +95,11 @@ Public Class PowerStageTests
         SMPS.Vars.Mc = 1
         SMPS.Mode.Init()
         Assert.Equal(CStr(Math.Round(SMPS.Mode.modulek(shown), 1)), form.tMod.Text)
+        ' At 1 Hz, the first tabulated frequency, the cursors move to index 0.
+        form.tFcMaxUse.Text = "1"
+        Press(form, form.CbutUpdateFirstFc)
+        Press(form, form.CbutRampCompUpdate)
+        Assert.Equal({0, 0}, {form.TrackBar1.Value, form.TrackBar2.Value})
     End Sub
 
 End Class
