@@ -820,7 +820,7 @@ Partial Class Form1
         Me.Label56.Location = New Point(4, 115)
         Me.Label56.Name = "Label56"
         Me.Label56.Size = New Size(136, 18)
-        Me.Label56.Text = "Sramp (V/s)"
+        Me.Label56.Text = "Sramp (A/s)"
         Me.tSramp1271.ReadOnly = True
         Me.tSramp1271.Location = New Point(142, 112)
         Me.tSramp1271.Name = "tSramp1271"

@@ -5,7 +5,7 @@ Public Class SMPSVars
     ''' <summary>
     ''' Collection keys are unique and case-insensitive, so registering the same Name twice throws.
     ''' </summary>
-    Public Sub SetVar(ByVal var As Object, ByVal Name As Object, ByVal def As Object)
+    Public Sub SetVar(ByRef var As Object, ByVal Name As Object, ByVal def As Object)
         var = New SMPSVarsVal()
         var.Name = Name
         var.Value = def
