@@ -4,9 +4,9 @@ Partial Module Functions
     Sub PlotLoop()
         SMPS.LoopControl.NeededGain = -SMPS.Mode.modulek(SMPS.Vars.LoopFC)
         SMPS.LoopControl.FcArg = SMPS.Mode.argument(SMPS.Vars.LoopFC)
-        ModArgCompute(SMPS.Vars.LoopFC, Form1.tModLoop.Text, Form1.tArgLoop.Text)
         SMPS.LoopControl.Init()
         CheckFpole()
+        ModArgCompute(SMPS.Vars.LoopFC, Form1.tModLoop.Text, Form1.tArgLoop.Text)
 
         Form1.tNeededGain.Text = (Math.Round(SMPS.LoopControl.NeededGain, 1))
         Form1.tNeededBoost.Text = (Math.Round(SMPS.LoopControl.NeededBoost, 1))

@@ -67,8 +67,8 @@ Partial Module Functions
                 'reload Gm
                 loadTab(crossFreq, SMPS.LoopControl)
 
-                ModGs = TabModule
-                ArgGs = TabArgument
+                ModGs = TabModule.Clone()
+                ArgGs = TabArgument.Clone()
                 ModTsFinal = TabModule
                 ArgTsFinal = TabArgument
 
@@ -167,18 +167,20 @@ Partial Module Functions
                             (TabModule(PointIndex) < 0) Then
 
                             ' Takes whichever neighbouring point is closer to 0 dB. For example,
-                            ' +2 dB then -0.5 dB gives the second point's frequency.
+                            ' +2 dB then -0.5 dB gives the second point's frequency, gain and phase.
                             If Math.Abs(TabModule(PointIndex - 1)) > Math.Abs(TabModule(PointIndex)) Then
                                 SMPS.Vars.FuncPointFc.Value = TabFrequency(PointIndex)
+                                ModFcPoint(0) = TabModule(PointIndex)
+                                ArgFcPoint(0) = TabArgument(PointIndex)
                             Else
                                 SMPS.Vars.FuncPointFc.Value = TabFrequency(PointIndex - 1)
+                                ModFcPoint(0) = TabModule(PointIndex - 1)
+                                ArgFcPoint(0) = TabArgument(PointIndex - 1)
                             End If
 
                             inCrossFreq2 = True
 
                             FcPoint(0) = SMPS.Vars.FuncPointFc.Value
-                            ModFcPoint(0) = TabModule(PointIndex - 1)
-                            ArgFcPoint(0) = TabArgument(PointIndex - 1)
 
                         Else : If TabModule(PointIndex) = 0 Then
                                 SMPS.Vars.FuncPointFc.Value = TabFrequency(PointIndex)
