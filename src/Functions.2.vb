@@ -18,9 +18,9 @@ Partial Module Functions
         SMPS.Vars.LoopPole = CSng(Form1.tPole.Text)
         SMPS.Vars.LoopZero = CSng(Form1.tZero.Text)
 
-        test1(SMPS.Vars.LoopFC, Form1.Chart3, "loop")
-        test1((SMPS.Vars.LoopFC), Form1.Chart4, "final")
-        Form1.tFinalFc.Text = (SMPS.Vars.LoopFC)
+        LoadAndPlot(SMPS.Vars.LoopFC, Form1.Chart3, "loop")
+        LoadAndPlot(SMPS.Vars.LoopFC, Form1.Chart4, "final")
+        Form1.tFinalFc.Text = SMPS.Vars.LoopFC
         Form1.tPhaseMargin.Text = Math.Round(SMPS.FinalComp.PhaseMargin(SMPS.LoopControl.FcArg, SMPS.LoopControl.argument(SMPS.Vars.LoopFC)), 1)
 
     End Sub

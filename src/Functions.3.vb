@@ -62,7 +62,7 @@ Partial Module Functions
             ' This uses the clamped crossover frequency, so it has to stay after the clamp.
             ModArgCompute(SMPS.Vars.PowerStageFC, Form1.tMod.Text, Form1.tArg.Text)
 
-            test1(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
+            LoadAndPlot(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
 
             Form1.tG0.Text = Round(SMPS.Mode.GoDb, 1)
             Form1.tFz1.Text = Round(SMPS.Mode.fz1, 1)

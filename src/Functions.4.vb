@@ -18,7 +18,7 @@ Partial Module Functions
         Form1.tRampCompSe.Text = Math.Round(SMPS.Mode.Se, 0)
 
 
-        test1(locFc, Form1.Chart2, "ramp")
+        LoadAndPlot(locFc, Form1.Chart2, "ramp")
         UpdateRampGen()
 
     End Sub

@@ -31,7 +31,7 @@ Partial Module Functions
         End If
 
         SMPS.LoopControl.Init()
-        test1(SMPS.Vars.LoopFC, Form1.Chart4, "newFP")
+        LoadAndPlot(SMPS.Vars.LoopFC, Form1.Chart4, "newFP")
         ' Rounding before scaling gives whole percent, e.g. 0.456 -> 46.
         Form1.tDutyCycleFP.Text = Math.Round(SMPS.Mode.D, 2) * 100
         Form1.tFinalFcFP.Text = Math.Round(SMPS.Vars.FuncPointFc.Value, 0)
@@ -50,7 +50,7 @@ Partial Module Functions
         SMPS.Vars.Mc = 1
         SMPS.Init()
         ModArgCompute(SMPS.Vars.PowerStageFC, Form1.tMod.Text, Form1.tArg.Text)
-        test1(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
+        LoadAndPlot(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
         SMPS.Vars.Mc = temp
         SMPS.Mode.Init()
     End Sub

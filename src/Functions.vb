@@ -1,5 +1,5 @@
 Partial Module Functions
-    Public Sub test1(ByVal crossFreq As Object, ByRef userchart As Object, ByVal plotType As Object)
+    Public Sub LoadAndPlot(ByVal crossFreq As Object, ByRef userchart As Object, ByVal plotType As Object)
 
         'variables are reinitiated
         TabModule = New Object(Elements) {}
