@@ -8,11 +8,11 @@ Partial Module Functions
         CheckFpole()
         ModArgCompute(SMPS.Vars.LoopFC, Form1.tModLoop.Text, Form1.tArgLoop.Text)
 
-        Form1.tNeededGain.Text = (Math.Round(SMPS.LoopControl.NeededGain, 1))
-        Form1.tNeededBoost.Text = (Math.Round(SMPS.LoopControl.NeededBoost, 1))
+        Form1.tNeededGain.Text = Math.Round(SMPS.LoopControl.NeededGain, 1)
+        Form1.tNeededBoost.Text = Math.Round(SMPS.LoopControl.NeededBoost, 1)
 
-        Form1.tPole.Text = (Math.Round(SMPS.LoopControl.fpk1, 1))
-        Form1.tZero.Text = (Math.Round(SMPS.LoopControl.fzk1, 1))
+        Form1.tPole.Text = Math.Round(SMPS.LoopControl.fpk1, 1)
+        Form1.tZero.Text = Math.Round(SMPS.LoopControl.fzk1, 1)
         ' Pole and zero are read back from the text boxes, so the stored values carry the same
         ' one-decimal rounding the user sees, not the raw fpk1 and fzk1.
         SMPS.Vars.LoopPole = CSng(Form1.tPole.Text)

@@ -83,7 +83,7 @@ Partial Module Functions
                 ' Ramp compensation is only offered when Qp is at least 1. The reference Mc grows with
                 ' duty cycle, e.g. D = 0.5 gives about 1.64.
                 If SMPS.Mode.Qp >= 1 Then
-                    OrigRampCompMc = (0.8183098861837907 / (1 - SMPS.Mode.D))
+                    OrigRampCompMc = ((0.5 + 1 / PI) / (1 - SMPS.Mode.D))
                     ' The ramp field is reset to 0 before RampCompUpdate reads it.
                     Form1.tRampComp.Text = 0
                     RampCompUpdate(SMPS.Vars.PowerStageFC)

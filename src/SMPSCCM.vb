@@ -37,8 +37,7 @@ Public Class SMPSCCM
         tL = (2 * Vars.Lp * Vars.TurnRatio ^ 2) / (Vars.Rload * Vars.Tsw)
     End Sub
     Sub compCs()
-        ' 9.8696... is pi squared.
-        Cs = 1 / ((9.869604401089358 * Vars.Fsw ^ 2) * Vars.Lp)
+        Cs = 1 / ((Math.PI ^ 2 * Vars.Fsw ^ 2) * Vars.Lp)
     End Sub
     Sub compSn()
         Sn = (Vars.Vbulk / Vars.Lp) * Vars.Rsense
@@ -50,25 +49,25 @@ Public Class SMPSCCM
         GoDb = 20 * Math.Log10(Go)
     End Sub
     Sub compfz1()
-        fz1 = 1 / (6.283185307179586 * Vars.Resr * Vars.Cout)
+        fz1 = 1 / (2 * Math.PI * Vars.Resr * Vars.Cout)
     End Sub
     Sub compfz2()
-        fz2 = ((1 - D) ^ 2 * Vars.Rload) / (6.283185307179586 * Vars.TurnRatio ^ 2 * D * Vars.Lp)
+        fz2 = ((1 - D) ^ 2 * Vars.Rload) / (2 * Math.PI * Vars.TurnRatio ^ 2 * D * Vars.Lp)
         ' MaxFc is set only here, at 30% of fz2.
         MaxFc = fz2 * 0.3
     End Sub
     Sub compfz3()
-        fz3 = Vars.TurnRatio ^ 2 / (6.283185307179586 * Cs * Vars.Rload * (1 - D))
+        fz3 = Vars.TurnRatio ^ 2 / (2 * Math.PI * Cs * Vars.Rload * (1 - D))
     End Sub
     Sub compfp1()
-        fp1 = (((1 - D) ^ 3 / tL) + 1 + D) / (6.283185307179586 * Vars.Rload * Vars.Cout)
+        fp1 = (((1 - D) ^ 3 / tL) + 1 + D) / (2 * Math.PI * Vars.Rload * Vars.Cout)
     End Sub
     Sub compSe()
         Se = (Vars.Mc - 1) * Sn
     End Sub
     Sub compQp()
         ' Abs keeps Qp positive on either side of Mc*(1-D) = 0.5, where it becomes infinite.
-        Qp = Math.Abs(1 / (3.141592653589793 * (Vars.Mc * (1 - D) - 0.5)))
+        Qp = Math.Abs(1 / (Math.PI * (Vars.Mc * (1 - D) - 0.5)))
     End Sub
     Sub compFn()
         Fn = Vars.Fsw / 2
@@ -82,6 +81,6 @@ Public Class SMPSCCM
     Function argument(ByVal f As Object) As Object
         ' Atan2 carries the double-pole phase past 90 degrees at Fn instead of wrapping, and the
         ' constant converts the result to degrees.
-        Return (Math.Atan2(f, fz1) - Math.Atan2(f, fz2) - Math.Atan2(f, fz3) - Math.Atan2(f, fp1) - Math.Atan2(f / (Fn * Qp), 1 - (f / Fn) ^ 2)) * 57.29577951308232
+        Return (Math.Atan2(f, fz1) - Math.Atan2(f, fz2) - Math.Atan2(f, fz3) - Math.Atan2(f, fp1) - Math.Atan2(f / (Fn * Qp), 1 - (f / Fn) ^ 2)) * (180 / Math.PI)
     End Function
 End Class

@@ -66,6 +66,6 @@ Public Class SMPSLoop
     End Function
     Public Function argument(ByVal f As Object) As Object 'Mag Module Angle Argument   
         ' The fixed offset is 270 degrees (3*pi/2 rad).
-        Return ((Math.Atan(f / fzk1) - Math.Atan(f / fpopto) - 4.71238898038469) * 57.295779513082323) 'RAD2DEG
+        Return ((Math.Atan(f / fzk1) - Math.Atan(f / fpopto) - 3 * Math.PI / 2) * (180 / Math.PI))
     End Function
 End Class
