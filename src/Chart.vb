@@ -3,16 +3,16 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Module Chart
 
     ''' <summary>
-    ''' userchart is late-bound. Its Name picks which Form1 chart gets the 450 curve points from
-    ''' TabModule, TabArgument and TabFrequency, which must each hold at least 450 entries. The axis
-    ''' scaling and zone shading below act on userchart itself, even when its name matches none of
-    ''' the four charts.
+    ''' userchart is late-bound. Its Name picks which Form1 chart gets the Elements curve points
+    ''' from TabModule, TabArgument and TabFrequency, which must each hold at least that many
+    ''' entries. The axis scaling and zone shading below act on userchart itself, even when its name
+    ''' matches none of the four charts.
     ''' </summary>
     Public Sub Plot2Chart(ByRef userchart)
 
-        Dim NewYMin, FcX, FcYMod, FcYArg, k
+        Dim YStep, FcX, FcYMod, FcYArg, k
         Dim i As Integer
-        Dim tModX, tFreqX, XMin, YMin As Double
+        Dim YMin, YMax As Double
 
         If userchart.name = "Chart1" Then
 
@@ -21,19 +21,15 @@ Module Chart
             Form1.Chart1.Series(5).Points.Clear()
 
             'Chargement du graph de gain
-            For i = 0 To 449
-                tModX = TabModule(i)
-                tFreqX = TabFrequency(i)
-                Form1.Chart1.Series(5).Points.AddXY(tFreqX, tModX)
+            For i = 0 To Elements - 1
+                Form1.Chart1.Series(5).Points.AddXY(TabFrequency(i), TabModule(i))
             Next
 
             Form1.Chart1.Series(4).Points.Clear()
 
             'Chargement du graph de phase
-            For i = 0 To 449
-                tModX = TabArgument(i)
-                tFreqX = TabFrequency(i)
-                Form1.Chart1.Series(4).Points.AddXY(tFreqX, tModX)
+            For i = 0 To Elements - 1
+                Form1.Chart1.Series(4).Points.AddXY(TabFrequency(i), TabArgument(i))
             Next
 
             'REINITIALISATION
@@ -57,7 +53,7 @@ Module Chart
                 If TabFrequency(k) = FcX Then
                     'AXE 10kHz A 1 MHz
                     Form1.TrackBar1.Value = k
-                    k = TabFrequency.Max
+                    Exit For
                 End If
             Next k
 
@@ -80,19 +76,15 @@ Module Chart
                 Form1.Chart2.Series(5).Points.Clear()
 
                 'Chargement du graph de gain
-                For i = 0 To 449
-                    tModX = TabModule(i)
-                    tFreqX = TabFrequency(i)
-                    Form1.Chart2.Series(5).Points.AddXY(tFreqX, tModX)
+                For i = 0 To Elements - 1
+                    Form1.Chart2.Series(5).Points.AddXY(TabFrequency(i), TabModule(i))
                 Next
 
                 Form1.Chart2.Series(4).Points.Clear()
 
                 'Chargement du graph de phase
-                For i = 0 To 449
-                    tModX = TabArgument(i)
-                    tFreqX = TabFrequency(i)
-                    Form1.Chart2.Series(4).Points.AddXY(tFreqX, tModX)
+                For i = 0 To Elements - 1
+                    Form1.Chart2.Series(4).Points.AddXY(TabFrequency(i), TabArgument(i))
                 Next
 
                 'REINITIALISATION
@@ -114,7 +106,7 @@ Module Chart
                     If TabFrequency(k) = FcX Then
                         'AXE 10kHz A 1 MHz
                         Form1.TrackBar2.Value = k
-                        k = TabFrequency.Max
+                        Exit For
                     End If
                 Next k
 
@@ -137,19 +129,15 @@ Module Chart
                         Form1.Chart3.Series(1).Points.Clear()
 
                         'Chargement du graph de gain
-                        For i = 0 To 449
-                            tModX = TabModule(i)
-                            tFreqX = TabFrequency(i)
-                            Form1.Chart3.Series(1).Points.AddXY(tFreqX, tModX)
+                        For i = 0 To Elements - 1
+                            Form1.Chart3.Series(1).Points.AddXY(TabFrequency(i), TabModule(i))
                         Next
 
                         Form1.Chart3.Series(0).Points.Clear()
 
                         'Chargement du graph de phase
-                        For i = 0 To 449
-                            tModX = TabArgument(i)
-                            tFreqX = TabFrequency(i)
-                            Form1.Chart3.Series(0).Points.AddXY(tFreqX, tModX)
+                        For i = 0 To Elements - 1
+                            Form1.Chart3.Series(0).Points.AddXY(TabFrequency(i), TabArgument(i))
                         Next
 
                         'REINITIALISATION
@@ -167,19 +155,15 @@ Module Chart
                             Form1.Chart4.Series(1).Points.Clear()
 
                             'Chargement du graph de gain
-                            For i = 0 To 449
-                                tModX = TabModule(i)
-                                tFreqX = TabFrequency(i)
-                                Form1.Chart4.Series(1).Points.AddXY(tFreqX, tModX)
+                            For i = 0 To Elements - 1
+                                Form1.Chart4.Series(1).Points.AddXY(TabFrequency(i), TabModule(i))
                             Next
 
                             Form1.Chart4.Series(0).Points.Clear()
 
                             'Chargement du graph de phase
-                            For i = 0 To 449
-                                tModX = TabArgument(i)
-                                tFreqX = TabFrequency(i)
-                                Form1.Chart4.Series(0).Points.AddXY(tFreqX, tModX)
+                            For i = 0 To Elements - 1
+                                Form1.Chart4.Series(0).Points.AddXY(TabFrequency(i), TabArgument(i))
                             Next
 
                             'REINITIALISATION
@@ -206,26 +190,26 @@ Module Chart
             End If
 
             ' Adjust Y & X axis scale
-        YMin = CLng(tabMinMax(1) + tabMinMax(1) * 0.1) + 10
+        YMax = CLng(tabMinMax(1) + tabMinMax(1) * 0.1) + 10
         ' Int floors toward minus infinity, so this snaps down to a multiple of 10. Example: a
         ' peak of 37 gives CLng(40.7) = 41, plus 10 is 51, snapped to 50 as the axis maximum.
-        YMin = Int(YMin / 10) * 10
-        userchart.ChartAreas(0).AxisY.Maximum = Math.Round(YMin, 0)
+        YMax = Int(YMax / 10) * 10
+        userchart.ChartAreas(0).AxisY.Maximum = Math.Round(YMax, 0)
             ' Example for a lowest value of -62: Abs(-68.2) + 10 = 78.2, snapped to 70, then
-            ' negated to give a minimum of -70. With a top of 50 the span is 120, so NewYMin is 12
+            ' negated to give a minimum of -70. With a top of 50 the span is 120, so YStep is 12
             ' and the interval becomes 20.
-            XMin = Math.Abs(tabMinMax(0) + tabMinMax(0) * 0.1) + 10
-            XMin = Int(XMin / 10) * 10
+            YMin = Math.Abs(tabMinMax(0) + tabMinMax(0) * 0.1) + 10
+            YMin = Int(YMin / 10) * 10
             If tabMinMax(0) + tabMinMax(0) * 0.1 < 0 Then
-            userchart.ChartAreas(0).AxisY.Minimum = -XMin
-            XMin = -XMin
-            NewYMin = (YMin - XMin) / 10 'to have 10 intervals
+            userchart.ChartAreas(0).AxisY.Minimum = -YMin
+            YMin = -YMin
+            YStep = (YMax - YMin) / 10 'to have 10 intervals
         Else
-            XMin = Int((tabMinMax(0) - tabMinMax(0) * 0.1 - 10) / 10) * 10
-            userchart.ChartAreas(0).AxisY.Minimum = XMin
-            NewYMin = (YMin - XMin) / 10 'to have 10 intervals
+            YMin = Int((tabMinMax(0) - tabMinMax(0) * 0.1 - 10) / 10) * 10
+            userchart.ChartAreas(0).AxisY.Minimum = YMin
+            YStep = (YMax - YMin) / 10 'to have 10 intervals
         End If
-        If NewYMin < 10 Then
+        If YStep < 10 Then
             userchart.ChartAreas(0).AxisY.Interval = 10
         Else
             userchart.ChartAreas(0).AxisY.Interval = 20
