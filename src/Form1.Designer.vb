@@ -166,7 +166,7 @@ Partial Class Form1
         Me.Label53 = New Label()
         Me.tDc1271 = New TextBox()
         Me.Label54 = New Label()
-        Me.tse1271 = New TextBox()
+        Me.tSe1271 = New TextBox()
         Me.Label55 = New Label()
         Me.tIpeak1271 = New TextBox()
         Me.Label56 = New Label()
@@ -210,7 +210,7 @@ Partial Class Form1
         Me.tPole = New TextBox()
         Me.Label66 = New Label()
         Me.tZero = New TextBox()
-        Me.CommandButton1 = New Button()
+        Me.CbutUpdatePoleZero = New Button()
         Me.lLoopFopto = New Label()
         Me.Chart3 = New DataVisualization.Charting.Chart()
         Me.Chart3Area1 = New DataVisualization.Charting.ChartArea()
@@ -805,10 +805,10 @@ Partial Class Form1
         Me.Label54.Name = "Label54"
         Me.Label54.Size = New Size(136, 18)
         Me.Label54.Text = "Se (V/ms)"
-        Me.tse1271.ReadOnly = True
-        Me.tse1271.Location = New Point(142, 60)
-        Me.tse1271.Name = "tse1271"
-        Me.tse1271.Size = New Size(90, 20)
+        Me.tSe1271.ReadOnly = True
+        Me.tSe1271.Location = New Point(142, 60)
+        Me.tSe1271.Name = "tSe1271"
+        Me.tSe1271.Size = New Size(90, 20)
         Me.Label55.Location = New Point(4, 89)
         Me.Label55.Name = "Label55"
         Me.Label55.Size = New Size(136, 18)
@@ -973,10 +973,10 @@ Partial Class Form1
         Me.tZero.Location = New Point(150, 248)
         Me.tZero.Name = "tZero"
         Me.tZero.Size = New Size(90, 20)
-        Me.CommandButton1.Location = New Point(8, 274)
-        Me.CommandButton1.Name = "CommandButton1"
-        Me.CommandButton1.Size = New Size(232, 24)
-        Me.CommandButton1.Text = "Update pole and zero"
+        Me.CbutUpdatePoleZero.Location = New Point(8, 274)
+        Me.CbutUpdatePoleZero.Name = "CbutUpdatePoleZero"
+        Me.CbutUpdatePoleZero.Size = New Size(232, 24)
+        Me.CbutUpdatePoleZero.Text = "Update pole and zero"
         Me.lLoopFopto.Location = New Point(8, 304)
         Me.lLoopFopto.Name = "lLoopFopto"
         Me.lLoopFopto.Size = New Size(232, 100)
@@ -1313,7 +1313,7 @@ Partial Class Form1
         Me.TabRamp3.Controls.Add(Me.Label53)
         Me.TabRamp3.Controls.Add(Me.tDc1271)
         Me.TabRamp3.Controls.Add(Me.Label54)
-        Me.TabRamp3.Controls.Add(Me.tse1271)
+        Me.TabRamp3.Controls.Add(Me.tSe1271)
         Me.TabRamp3.Controls.Add(Me.Label55)
         Me.TabRamp3.Controls.Add(Me.tIpeak1271)
         Me.TabRamp3.Controls.Add(Me.Label56)
@@ -1339,7 +1339,7 @@ Partial Class Form1
         Me.TabPage4.Controls.Add(Me.tPole)
         Me.TabPage4.Controls.Add(Me.Label66)
         Me.TabPage4.Controls.Add(Me.tZero)
-        Me.TabPage4.Controls.Add(Me.CommandButton1)
+        Me.TabPage4.Controls.Add(Me.CbutUpdatePoleZero)
         Me.TabPage4.Controls.Add(Me.lLoopFopto)
         Me.TabPage4.Controls.Add(Me.Chart3)
         Me.TabPage5.Controls.Add(Me.Label67)
@@ -1547,7 +1547,7 @@ Partial Class Form1
     Friend WithEvents Label53 As Label
     Friend WithEvents tDc1271 As TextBox
     Friend WithEvents Label54 As Label
-    Friend WithEvents tse1271 As TextBox
+    Friend WithEvents tSe1271 As TextBox
     Friend WithEvents Label55 As Label
     Friend WithEvents tIpeak1271 As TextBox
     Friend WithEvents Label56 As Label
@@ -1591,7 +1591,7 @@ Partial Class Form1
     Friend WithEvents tPole As TextBox
     Friend WithEvents Label66 As Label
     Friend WithEvents tZero As TextBox
-    Friend WithEvents CommandButton1 As Button
+    Friend WithEvents CbutUpdatePoleZero As Button
     Friend WithEvents lLoopFopto As Label
     Friend WithEvents Chart3 As DataVisualization.Charting.Chart
     Friend WithEvents Chart3Area1 As DataVisualization.Charting.ChartArea

@@ -42,7 +42,7 @@ Public Class Form1
         UpdateLoop()
     End Sub
 
-    Private Sub CommandButton1_Click() Handles CommandButton1.Click
+    Private Sub CbutUpdatePoleZero_Click() Handles CbutUpdatePoleZero.Click
         If BadVal <> 0 Then Exit Sub
         SMPS.Vars.LoopUser = True
         SMPS.Vars.LoopPole = CDbl(tPole.Text)
@@ -78,23 +78,23 @@ Public Class Form1
 
     Private Sub FirstFc_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tFcMaxUse.TextChanged
         checkVal(sender, 0)
-        BackColRed(CbutUpdateFirstFc)
+        BackColGreenYellow(CbutUpdateFirstFc)
     End Sub
 
     Private Sub Ramp_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tRampComp.TextChanged,
             tR1.TextChanged, tC1.TextChanged, tVdrv.TextChanged, tRint.TextChanged
         checkVal(sender, 0)
-        BackColRed(CbutRampCompUpdate)
+        BackColGreenYellow(CbutRampCompUpdate)
     End Sub
 
     Private Sub Loop_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tFc.TextChanged, tPM.TextChanged
         checkVal(sender, 0)
-        BackColRed(CbutUpdateLoop)
+        BackColGreenYellow(CbutUpdateLoop)
     End Sub
 
     Private Sub PoleZero_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tPole.TextChanged, tZero.TextChanged
         checkVal(sender, 0)
-        BackColRed(CommandButton1)
+        BackColGreenYellow(CbutUpdatePoleZero)
     End Sub
 
     Private Sub Input_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tVbulk.Leave, tFsw.Leave, tVout.Leave,

@@ -49,7 +49,7 @@ Partial Module Functions
         Form1.tFc.Text = SMPS.Vars.LoopFC
         Form1.tPM.Text = SMPS.Vars.LoopPM
 
-        BackColGrey(Form1.CommandButton1)
+        BackColGrey(Form1.CbutUpdatePoleZero)
         BackColGrey(Form1.CbutUpdateLoop)
         Form1.CbutUpdateFinal.BackColor = Color.GreenYellow
 

@@ -20,7 +20,7 @@ Partial Module Functions
 
         Form1.tSeGeneric.Text = Round(SMPS.Mode.Se / 1000, 2)
         Form1.tSe1216.Text = Round(SMPS.Mode.Se / 1000, 2)
-        Form1.tse1271.Text = Round(SMPS.Mode.Se / 1000, 2)
+        Form1.tSe1271.Text = Round(SMPS.Mode.Se / 1000, 2)
 
         Form1.tRint1216.Text = 19.0
         Form1.tVpeak1216.Text = 2.9

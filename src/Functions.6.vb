@@ -37,7 +37,7 @@ Partial Module Functions
             BackColRedt(val)
         End If
     End Sub
-    Public Sub BackColRed(ByVal cbut)
+    Public Sub BackColGreenYellow(ByVal cbut)
         cbut.BackColor = Color.GreenYellow
     End Sub
     Public Sub BackColGrey(ByVal cbut)

@@ -28,8 +28,8 @@ Public Class LoopTests
         Press(form, form.CbutValidSpec)
         form.tPole.Text = "3000"
         form.tZero.Text = "300"
-        Assert.Equal(Color.GreenYellow, form.CommandButton1.BackColor)
-        Press(form, form.CommandButton1)
+        Assert.Equal(Color.GreenYellow, form.CbutUpdatePoleZero.BackColor)
+        Press(form, form.CbutUpdatePoleZero)
         Assert.True(SMPS.Vars.LoopUser)
         Assert.Equal({3000.0, 300.0}, {CDbl(SMPS.LoopControl.fpk1), CDbl(SMPS.LoopControl.fzk1)})
         Assert.Equal(3000.0, SMPS.TL431.fpk1)
@@ -38,7 +38,7 @@ Public Class LoopTests
         ' A pole over the optocoupler's limit is kept as typed and shown in red.
         Dim fc As Object = SMPS.Vars.LoopFC
         form.tPole.Text = "6000"
-        Press(form, form.CommandButton1)
+        Press(form, form.CbutUpdatePoleZero)
         Assert.Equal({6000.0, 300.0}, {CDbl(SMPS.LoopControl.fpk1), CDbl(SMPS.LoopControl.fzk1)})
         Assert.Equal({"6000", fc}, {form.tPole.Text, SMPS.Vars.LoopFC})
         Assert.Equal(Color.Red, form.lLoopFopto.ForeColor)
