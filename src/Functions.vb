@@ -182,16 +182,12 @@ Partial Module Functions
 
                             FcPoint(0) = SMPS.Vars.FuncPointFc.Value
 
-                        Else : If TabModule(PointIndex) = 0 Then
-                                SMPS.Vars.FuncPointFc.Value = TabFrequency(PointIndex)
-                                inCrossFreq2 = True
-                                FcPoint(0) = SMPS.Vars.FuncPointFc.Value
-                                ModFcPoint(0) = TabModule(PointIndex)
-                                ArgFcPoint(0) = TabArgument(PointIndex)
-
-
-                            End If
-
+                        ElseIf TabModule(PointIndex) = 0 Then
+                            SMPS.Vars.FuncPointFc.Value = TabFrequency(PointIndex)
+                            inCrossFreq2 = True
+                            FcPoint(0) = SMPS.Vars.FuncPointFc.Value
+                            ModFcPoint(0) = TabModule(PointIndex)
+                            ArgFcPoint(0) = TabArgument(PointIndex)
                         End If
                     End If
                 End If
