@@ -46,12 +46,12 @@ Partial Module Functions
         SMPS.Vars.CTR = Form1.tCTR.Text / 100
         ' Mc is forced to 1 only for the power-stage computation and plot, then restored and the
         ' mode computed again with it, so that the loop sees the ramp.
-        Dim temp As Object = SMPS.Vars.Mc
+        Dim savedMc As Object = SMPS.Vars.Mc
         SMPS.Vars.Mc = 1
         SMPS.Init()
         ModArgCompute(SMPS.Vars.PowerStageFC, Form1.tMod.Text, Form1.tArg.Text)
         LoadAndPlot(SMPS.Vars.PowerStageFC, Form1.Chart1, "norm")
-        SMPS.Vars.Mc = temp
+        SMPS.Vars.Mc = savedMc
         SMPS.Mode.Init()
     End Sub
 

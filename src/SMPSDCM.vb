@@ -63,7 +63,7 @@ Public Class SMPSDCM
 
     Private Sub compGoDb()
         ' Go at zero gives negative infinity; a negative Go gives NaN.
-        GoDb = CSng(20 * Math.Log10(Go))
+        GoDb = 20 * Math.Log10(Go)
     End Sub
 
     Private Sub compfz1()
@@ -73,7 +73,7 @@ Public Class SMPSDCM
     Private Sub compfz2()
         fz2 = Vars.Rload / ((2 * Math.PI * Vars.TurnRatio ^ 2 * M * (1 + M)) * Vars.Lp)
         ' Crossover limit at 30% of fz2: 10 kHz gives 3 kHz.
-        MaxFc = CSng(fz2 * 0.3)
+        MaxFc = fz2 * 0.3
     End Sub
 
     Private Sub compfp1()
