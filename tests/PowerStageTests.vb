@@ -75,7 +75,7 @@ Public Class PowerStageTests
         GetZone(-30, 0, TabFrequency(2), zones)
         GetZone(-10, 0, TabFrequency(3), zones)
         GetZone(-10, 0, TabFrequency(448), zones)
-        GetZone(-10, 0, TabFrequency(449), zones)
+        GetZone(-10, 0, TabFrequency(Elements - 1), zones)
         Dim entries = zones.Cast(Of SMPSZone)()
         Assert.Equal({1, 2, 1, 1}, entries.Select(Function(z) CInt(z.CompType)))
         Assert.Equal({1.0, 1.1, 1.3, 99000.0}, entries.Select(Function(z) Math.Round(z.LastFreq, 6)))
