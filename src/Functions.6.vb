@@ -26,7 +26,7 @@ Partial Module Functions
                 val.text = Min
                 BackColRedt(val)
             End If
-            BackColGreyt(val)
+            If CDbl(val.text) > Min Then BackColGreyt(val) Else BackColRedt(val)
         Else
             BackColRedt(val)
         End If

@@ -61,6 +61,13 @@ Public Class FinalAndInputTests
         form.tVout.Text = "19,"
         Assert.Equal("19" & Threading.Thread.CurrentThread.CurrentCulture.NumberFormat.NumberDecimalSeparator, form.tVout.Text)
         Assert.Equal(before, BadVal)
+        form.tFsw.Text = "abc"
+        Assert.Equal(Color.Red, form.tFsw.BackColor)
+        Assert.Equal(before + 1, BadVal)
+        Press(form, form.CbutValidSpec)
+        Assert.Equal({"CCM", "48"}, {form.lOperMode.Text, form.tDutyCycle.Text})
+        form.tFsw.Text = "65"
+        Assert.Equal(before, BadVal)
     End Sub
 
 End Class
